@@ -13,22 +13,6 @@ Public Class MeasureTests
         Assert.InRange(CDbl(actual), expected - Math.Abs(expected) / 100, expected + Math.Abs(expected) / 100)
     End Sub
 
-    Shared Function Row(i As Integer) As Object()
-        Return Run(Function() Enumerable.Range(0, 5).Select(Function(c) Main.DataGridView2(c, i).Value).ToArray())
-    End Function
-
-    ''' <summary>Capture, Calibrate, Refresh and Record with the stand-in of these settings.</summary>
-    Shared Sub RecordOnce(type As Integer, ParamArray settings As Double())
-        NewExperiment("0.16", "1.05", type)
-        Connect(settings)
-        Capture()
-        Run(Sub()
-                Main.Button12.PerformClick()
-                Main.Button10.PerformClick()
-                Main.Button7.PerformClick()
-            End Sub)
-    End Sub
-
     <Fact>
     Sub ConnectAndDisconnectShowThePortState()
         Connect(Standard)
@@ -80,7 +64,8 @@ Public Class MeasureTests
 
     <Fact>
     Sub RecordInVoltageModeGivesEcPrPsAndMarksTheLoop()
-        RecordOnce(1, Standard)
+        Refresh()
+        Record(1, Standard)
         Dim values As Object() = Row(0)
         Assert.Equal(1, values(0))
         Assert.Equal(1500 / (2 * 0.16), CDbl(values(1)), 3)
@@ -95,10 +80,10 @@ Public Class MeasureTests
 
     <Fact>
     Sub RecordInTempModeLeavesOutANegativeEc()
-        RecordOnce(2, 150, 675, 10, -4, 3, 2)
+        Refresh()
+        Record(2, 150, 675, 10, -4, 3, 2)
         Assert.Equal(1, Run(Function() Main.DataGridView2.RowCount))
-        Run(Sub() Main.Button10.PerformClick())
-        RecordOnce(2, Standard)
+        Record(2, Standard)
         Dim values As Object() = Row(0)
         Assert.Equal(temperature, values(1))
         Near(4 * z / 0.16, values(2))
@@ -106,11 +91,10 @@ Public Class MeasureTests
 
     <Fact>
     Sub RecordWithNoTypeGivesVppAndTemperatureAndRefreshClears()
-        RecordOnce(3, Standard)
+        Refresh()
+        Record(3, Standard)
         Assert.Equal(New Object() {1, 1500.0F, temperature, Nothing, Nothing}, Row(0))
-        Run(Sub()
-                Main.Button10.PerformClick()
-                Assert.Equal(1, Main.DataGridView2.RowCount)
-            End Sub)
+        Refresh()
+        Assert.Equal(1, Run(Function() Main.DataGridView2.RowCount))
     End Sub
 End Class

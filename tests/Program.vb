@@ -97,6 +97,27 @@ Module Program
         Next
     End Sub
 
+    ''' <summary>New Experiment of that type, Connect, Capture, Calibrate and Record.</summary>
+    Sub Record(type As Integer, ParamArray settings As Double())
+        NewExperiment("0.16", "1.05", type)
+        Connect(settings)
+        Capture()
+        Run(Sub()
+                Main.Button12.PerformClick()
+                Main.Button7.PerformClick()
+            End Sub)
+    End Sub
+
+    ''' <summary>Refresh: empties the results table.</summary>
+    Sub Refresh()
+        Run(Sub() Main.Button10.PerformClick())
+    End Sub
+
+    ''' <summary>The values of row i of the results table.</summary>
+    Function Row(i As Integer) As Object()
+        Return Run(Function() Enumerable.Range(0, 5).Select(Function(c) Main.DataGridView2(c, i).Value).ToArray())
+    End Function
+
     ''' <summary>
     ''' Disconnects, starts the stand-in with these settings (see stubs/Instrument/Instrument.vb)
     ''' and connects with the default port name.

@@ -24,16 +24,12 @@ Public Class MeasureTests
 
     <Fact>
     Sub OnlineShowsTheWordsAndTheLiveLoopUntilOffline()
-        Connect(Standard)
-        Run(Sub()
-                Main.Label2.Text = ""
-                Main.Button9.PerformClick()
-            End Sub)
-        WaitFor(Function() Main.Label2.Text <> "" AndAlso Main.Chart1.Series(0).Points.Count > 100)
+        Connect(150, 675, 8, 4, 3, 2)
+        Run(Sub() Main.Button9.PerformClick())
+        WaitFor(Function() Main.Chart1.Series(0).Points.Count > 0 AndAlso Math.Round(Main.Chart1.Series(0).Points.Max(Function(p) p.X), 1) = 8)
         Run(Sub()
                 Assert.Equal("150", Main.Label2.Text)
                 Assert.Equal(temperature.ToString(), Main.Label9.Text)
-                Assert.Equal(-10, Main.Chart1.Series(0).Points.Min(Function(p) p.X), 2)
                 Main.Button3.PerformClick()
                 Assert.False(Main.Timer2.Enabled)
             End Sub)
@@ -42,7 +38,11 @@ Public Class MeasureTests
     <Fact>
     Sub PlotCapturesOneLoopAndEnablesRecord()
         Connect(Standard)
-        Run(Sub() Main.Button4.PerformClick())
+        Capture()
+        Run(Sub()
+                Main.Button7.PerformClick()
+                Main.Button4.PerformClick()
+            End Sub)
         WaitFor(Function() Main.Label1.Text = "--DONE--")
         Run(Sub()
                 Assert.True(Main.Button7.Enabled)

@@ -55,7 +55,7 @@ Module Program
     ''' </summary>
     Function Answer(button As Button, Optional fileName As String = Nothing) As String
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        anchor.BeginInvoke(New Action(AddressOf button.PerformClick))
+        Dim click As IAsyncResult = anchor.BeginInvoke(New Action(AddressOf button.PerformClick))
         WaitFor(Function() Application.OpenForms.OfType(Of Form).Any(Function(f) f.Modal))
         Answer = Run(Function()
                        Dim modal As Form = Application.OpenForms.OfType(Of Form).First(Function(f) f.Modal)
@@ -68,7 +68,7 @@ Module Program
                        CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
                        Return fileName
                    End Function)
-        Run(Sub() Application.DoEvents()) ' returns once the click's handler has finished
+        anchor.EndInvoke(click)
     End Function
 
     ''' <summary>

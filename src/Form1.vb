@@ -676,9 +676,9 @@ Public Class Form1
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         '===============> Delay Timer<============
-        delay = delay + 1 ' Increamenting the  count value
 
         If SerialPort1.IsOpen() = True Then
+            delay = delay + 1 ' Increamenting the  count value
             If delay = 1 Then
                 buffer(0) = &HFE
                 SerialPort1.Write(buffer, 0, 1)

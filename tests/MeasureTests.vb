@@ -36,6 +36,22 @@ Public Class MeasureTests
     End Sub
 
     <Fact>
+    Sub MeasuringGoesOnAfterDisconnectWhileOnline()
+        Connect(Standard)
+        Run(Sub() Main.Button9.PerformClick())
+        WaitFor(Function() Main.Label2.Text = "150")
+        Run(Sub() Main.Button2.PerformClick())
+        Dim ticks As Integer
+        Dim count As EventHandler = Sub() ticks += 1
+        Run(Sub() AddHandler Main.Timer2.Tick, count)
+        WaitFor(Function() ticks > 40)
+        Run(Sub() RemoveHandler Main.Timer2.Tick, count)
+        Reconnect(300, 675, 10, 4, 3, 2)
+        WaitFor(Function() Main.Label2.Text = "300")
+        Capture()
+    End Sub
+
+    <Fact>
     Sub PlotCapturesOneLoopAndEnablesRecord()
         Connect(Standard)
         Capture()

@@ -118,15 +118,18 @@ Module Program
         Return Run(Function() Enumerable.Range(0, 5).Select(Function(c) Main.DataGridView2(c, i).Value).ToArray())
     End Function
 
+    ''' <summary>OFFLINE, then Reconnect.</summary>
+    Sub Connect(ParamArray settings As Double())
+        Run(Sub() Main.Button3.PerformClick())
+        Reconnect(settings)
+    End Sub
+
     ''' <summary>
     ''' Disconnects, starts the stand-in with these settings (see stubs/Instrument/Instrument.vb)
     ''' and connects with the default port name.
     ''' </summary>
-    Sub Connect(ParamArray settings As Double())
-        Run(Sub()
-                Main.Button3.PerformClick()
-                Main.Button2.PerformClick()
-            End Sub)
+    Sub Reconnect(ParamArray settings As Double())
+        Run(Sub() Main.Button2.PerformClick())
         StopInstrument()
         Dim command As String = "mono " & Environment.GetEnvironmentVariable("INSTRUMENT_EXE") & " " &
             String.Join(" ", settings.Select(Function(s) s.ToString(CultureInfo.InvariantCulture)))

@@ -783,7 +783,7 @@ Public Class Form1
                 For j = 0 To DataGridView2.ColumnCount - 1
                     For k As Integer = 1 To DataGridView2.Columns.Count
                         xlSheet.Cells(5, k) = DataGridView2.Columns(k - 1).HeaderText
-                        xlSheet.Cells(i + 6, j + 1) = DataGridView2(j, i).Value.ToString()
+                        xlSheet.Cells(i + 6, j + 1) = DataGridView2(j, i).Value?.ToString()
                     Next
                 Next
             Next

@@ -14,9 +14,11 @@ Public Class ResultsTests
         Return Run(Function() Main.Chart1.Series(series).Points.ToArray())
     End Function
 
-    Shared Function Saved(type As Integer) As String()
+    Shared Function Saved(ParamArray types As Integer()) As String()
         Refresh()
-        Record(type, 150, 675, 10, 4, 3, 2)
+        For Each type As Integer In types
+            Record(type, 150, 675, 10, 4, 3, 2)
+        Next
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".xls")
         Answer(Main.Button8, file)
         Saved = IO.File.ReadAllLines(file)
@@ -48,13 +50,12 @@ Public Class ResultsTests
     End Sub
 
     <Fact>
-    Sub SaveWritesTheSampleAndTheTable()
-        Dim lines As String() = Saved(1)
-        Dim values As Object() = Row(0)
+    Sub SaveWritesTheSampleAndTheTableWithABlankModeRow()
+        Dim lines As String() = Saved(3, 1)
         Assert.Equal({"Sample Diameter(cm) : 1.05", "Sample Thickness(cm) : 0.16", "Z=(Vpp/X) : 075", ""}, lines.Take(4))
         Assert.Equal("S.No." & vbTab & "E (V/cm)    " & vbTab & "Ec (V/cm)   " & vbTab & "Pr (µC/cm^2)" & vbTab & "Ps (µC/cm^2)", lines(4))
-        Assert.Equal(String.Join(vbTab, values), lines(5))
-        Assert.Equal(6, lines.Length)
+        Assert.Equal("1" & vbTab & "1500" & vbTab & "25" & vbTab & vbTab, lines(5))
+        Assert.Equal({String.Join(vbTab, Row(1))}, lines.Skip(6))
     End Sub
 
     <Fact>

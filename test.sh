@@ -3,6 +3,6 @@
 # serial-line setup of stubs/Instrument/serial-line.sh; the tests start the instrument stand-in.
 set -e
 cd "$(dirname "$0")"
-. stubs/Instrument/serial-line.sh
-trap 'pkill -f "link=COM15 EXEC" || true; rm -f "$MONO_CONFIG"' EXIT
+. stubs/Instrument/serial-line.sh ""
+trap 'rm -f "$MONO_CONFIG"' EXIT
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SOLVENO.Tests.vbproj "$@"

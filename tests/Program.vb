@@ -5,8 +5,9 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Starts the program as its start command does, My.Application.Run on one STA thread with its
-''' message loop, and the instrument stand-in (stubs/Instrument) behind a pty linked as COM15. Tests
-''' act on the program's own forms through Run and wait for its timers with WaitFor.
+''' message loop, and the instrument stand-in (stubs/Instrument) behind a pty linked as COM15, which
+''' it stops when the test run ends. Tests act on the program's own forms through Run and wait for
+''' its timers with WaitFor.
 ''' </summary>
 Module Program
     Private anchor As Control
@@ -31,6 +32,7 @@ Module Program
         anchor = control
         WaitFor(Function() Application.OpenForms.OfType(Of Form1).Any(Function(f) f.Visible))
         Main = Run(Function() My.Forms.Form1)
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() StopInstrument()
     End Sub
 
     Function Run(Of T)(f As Func(Of T)) As T

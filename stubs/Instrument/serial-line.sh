@@ -7,7 +7,7 @@ export MONO_CONFIG=$(mktemp)
 sed '/<dllmap dll="MonoPosixHelper"/i <dllmap dll="MonoPosixHelper"><dllentry name="set_signal" target="abs"/></dllmap>' /etc/mono/config > "$MONO_CONFIG"
 export INSTRUMENT_EXE="$here/bin/Debug/net48/Instrument.exe"
 dotnet build "$here/Instrument.vbproj" -nologo -v q >/dev/null
-if [ $# -gt 0 ]; then
+if [ -n "$1" ]; then
     socat pty,raw,echo=0,link="$1/COM15" EXEC:"mono $INSTRUMENT_EXE${2:+ ${*:2}}" &
     instrument_pid=$!
 fi

@@ -41,14 +41,30 @@ Public Class MeasureTests
         Run(Sub() Main.Button9.PerformClick())
         WaitFor(Function() Main.Label2.Text = "150")
         Run(Sub() Main.Button2.PerformClick())
-        Dim ticks As Integer
-        Dim count As EventHandler = Sub() ticks += 1
-        Run(Sub() AddHandler Main.Timer2.Tick, count)
-        WaitFor(Function() ticks > 40)
-        Run(Sub() RemoveHandler Main.Timer2.Tick, count)
+        WaitForTicks(41)
         Reconnect(300, 675, 10, 4, 3, 2)
         WaitFor(Function() Main.Label2.Text = "300")
         Capture()
+    End Sub
+
+    <Fact>
+    Sub CaptureStartedBeforeConnectEndsOnceConnected()
+        Run(Sub()
+                Main.Button3.PerformClick()
+                Main.Button2.PerformClick()
+                Main.Button6.PerformClick()
+            End Sub)
+        WaitForTicks(41)
+        Reconnect(Standard)
+        WaitFor(Function() Main.Label1.Text = "--DONE--")
+    End Sub
+
+    Shared Sub WaitForTicks(count As Integer)
+        Dim ticks As Integer
+        Dim tick As EventHandler = Sub() ticks += 1
+        Run(Sub() AddHandler Main.Timer2.Tick, tick)
+        WaitFor(Function() ticks >= count)
+        Run(Sub() RemoveHandler Main.Timer2.Tick, tick)
     End Sub
 
     <Fact>

@@ -50,7 +50,6 @@ Public Class MeasureTests
     <Fact>
     Sub CaptureStartedBeforeConnectEndsOnceConnected()
         Run(Sub()
-                Main.Button3.PerformClick()
                 Main.Button2.PerformClick()
                 Main.Button6.PerformClick()
             End Sub)

@@ -3,11 +3,11 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Imports Excel = Microsoft.Office.Interop.Excel
 Public Class Form1
     ''' <summary>
-    ''' galvabex holds the trace bound to Series 0 (columns X, Y) and seldetro the trace or markers
-    ''' bound to Series 1 (columns A, B). Both are cleared on tick 1 of Timer2.
+    ''' series0_table holds the trace bound to Series 0 (columns X, Y) and series1_table the trace or
+    ''' markers bound to Series 1 (columns A, B). Both are cleared on tick 1 of Timer2.
     ''' </summary>
-    Dim galvabex As New DataTable
-    Dim seldetro As New DataTable
+    Dim series0_table As New DataTable
+    Dim series1_table As New DataTable
     ''' <summary>
     ''' X_0, Y_0 keep the first loop point; x1, y1, x2, y2 are the inputs and x_point, y_point the
     ''' outputs of calculate.
@@ -28,12 +28,12 @@ Public Class Form1
 
 
         'Datatable for x-signal
-        galvabex.Columns.Add("X", GetType(Single))
-        galvabex.Columns.Add("Y", GetType(Single))
+        series0_table.Columns.Add("X", GetType(Single))
+        series0_table.Columns.Add("Y", GetType(Single))
 
         'Datatable for x-signal
-        seldetro.Columns.Add("A", GetType(Single))
-        seldetro.Columns.Add("B", GetType(Single))
+        series1_table.Columns.Add("A", GetType(Single))
+        series1_table.Columns.Add("B", GetType(Single))
 
         'Giving Port Name in Combo box
         ComboBox1.Text = "COM15"
@@ -92,11 +92,11 @@ Public Class Form1
         End With
 
         ' Seeds one (0, 0) point so Series 0 has data to bind before any capture.
-        galvabex.Rows.Add(New Object() {X, Y})
+        series0_table.Rows.Add(New Object() {X, Y})
 
         With Chart1.Series(0)
             .Color = Color.Magenta
-            .Points.DataBind(galvabex.DefaultView, "X", "Y", Nothing)
+            .Points.DataBind(series0_table.DefaultView, "X", "Y", Nothing)
             .ChartType = SeriesChartType.Line
             .BorderWidth = 2
         End With
@@ -259,19 +259,19 @@ Public Class Form1
             ' Integer i divided with / gives a Double, so the 120 samples span 0 to 9.92 on the 0
             ' to 10 time axis.
             time = i / 12
-            galvabex.Rows.Add(New Object() {time, X})
+            series0_table.Rows.Add(New Object() {time, X})
         Next
 
         With Chart1.Series(0)
             .Color = Color.Magenta
-            .Points.DataBind(galvabex.DefaultView, "X", "Y", Nothing)
+            .Points.DataBind(series0_table.DefaultView, "X", "Y", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Line
             .BorderWidth = 2
         End With
 
         With Chart1.Series(1)
             .Color = Color.Red
-            .Points.DataBind(seldetro.DefaultView, "A", "B", Nothing)
+            .Points.DataBind(series1_table.DefaultView, "A", "B", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Line
             .BorderWidth = 2
         End With
@@ -296,19 +296,19 @@ Public Class Form1
 
             time = i / 12
 
-            galvabex.Rows.Add(New Object() {time, Y})
+            series0_table.Rows.Add(New Object() {time, Y})
         Next
 
         With Chart1.Series(0)
             .Color = Color.Magenta
-            .Points.DataBind(galvabex.DefaultView, "X", "Y", Nothing)
+            .Points.DataBind(series0_table.DefaultView, "X", "Y", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Line
             .BorderWidth = 2
         End With
 
         With Chart1.Series(1)
             .Color = Color.Red
-            .Points.DataBind(seldetro.DefaultView, "A", "B", Nothing)
+            .Points.DataBind(series1_table.DefaultView, "A", "B", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Line
             .BorderWidth = 2
         End With
@@ -337,7 +337,7 @@ Public Class Form1
             If sr < 90 Then
                 DataGridView1.Rows.Add(New Object() {sr, X, Y})
 
-                galvabex.Rows.Add(New Object() {X, Y})
+                series0_table.Rows.Add(New Object() {X, Y})
                 If sr = 1 Then
                     X_0 = X
                     Y_0 = Y
@@ -345,7 +345,7 @@ Public Class Form1
             Else
                 If X <= X_0 Then
                     DataGridView1.Rows.Add(New Object() {sr, X, Y})
-                    galvabex.Rows.Add(New Object() {X, Y})
+                    series0_table.Rows.Add(New Object() {X, Y})
 
                 End If
             End If
@@ -353,17 +353,17 @@ Public Class Form1
         ' Appending the first point again closes the loop. Button7 relies on this duplicate
         ' sitting at row RowCount - 2; sr here still holds its value from the last iteration.
         DataGridView1.Rows.Add(New Object() {sr, X_0, Y_0})
-        galvabex.Rows.Add(New Object() {X_0, Y_0})
+        series0_table.Rows.Add(New Object() {X_0, Y_0})
 
         With Chart1.Series(0)
             .Color = Color.Magenta
-            .Points.DataBind(galvabex.DefaultView, "X", "Y", Nothing)
+            .Points.DataBind(series0_table.DefaultView, "X", "Y", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Line
             .BorderWidth = 5
         End With
         With Chart1.Series(1)
             .Color = Color.Maroon
-            .Points.DataBind(seldetro.DefaultView, "A", "B", Nothing)
+            .Points.DataBind(series1_table.DefaultView, "A", "B", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Point
             .BorderWidth = 2
         End With
@@ -387,20 +387,20 @@ Public Class Form1
             Y = ((Y - 2048) / 409.6) 'using scaling of  directly coming from probe
 
             time = i / 12
-            galvabex.Rows.Add(New Object() {time, X})
-            seldetro.Rows.Add(New Object() {time, Y})
+            series0_table.Rows.Add(New Object() {time, X})
+            series1_table.Rows.Add(New Object() {time, Y})
         Next
 
         With Chart1.Series(0)
             .Color = Color.Magenta
-            .Points.DataBind(galvabex.DefaultView, "X", "Y", Nothing)
+            .Points.DataBind(series0_table.DefaultView, "X", "Y", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Line
             .BorderWidth = 2
         End With
 
         With Chart1.Series(1)
             .Color = Color.Red
-            .Points.DataBind(seldetro.DefaultView, "A", "B", Nothing)
+            .Points.DataBind(series1_table.DefaultView, "A", "B", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Line
             .BorderWidth = 2
         End With
@@ -426,7 +426,7 @@ Public Class Form1
             If sr < 90 Then
                 DataGridView1.Rows.Add(New Object() {sr, X, Y})
 
-                galvabex.Rows.Add(New Object() {X, Y})
+                series0_table.Rows.Add(New Object() {X, Y})
                 If sr = 1 Then
                     X_0 = X
                     Y_0 = Y
@@ -435,23 +435,23 @@ Public Class Form1
             Else
                 If X <= X_0 Then
                     DataGridView1.Rows.Add(New Object() {sr, X, Y})
-                    galvabex.Rows.Add(New Object() {X, Y})
+                    series0_table.Rows.Add(New Object() {X, Y})
                 End If
 
             End If
         Next
         DataGridView1.Rows.Add(New Object() {sr, X_0, Y_0})
-        galvabex.Rows.Add(New Object() {X_0, Y_0})
+        series0_table.Rows.Add(New Object() {X_0, Y_0})
 
         With Chart1.Series(0)
             .Color = Color.Magenta
-            .Points.DataBind(galvabex.DefaultView, "X", "Y", Nothing)
+            .Points.DataBind(series0_table.DefaultView, "X", "Y", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Line
             .BorderWidth = 5
         End With
         With Chart1.Series(1)
             .Color = Color.Maroon
-            .Points.DataBind(seldetro.DefaultView, "A", "B", Nothing)
+            .Points.DataBind(series1_table.DefaultView, "A", "B", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Point
             .BorderWidth = 2
         End With
@@ -497,7 +497,7 @@ Public Class Form1
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim n As Byte
 
-        Dim z, x_top, y_top, x_bottom, y_bottom, x_left, x_right, xbar1, ybar1, xbar, ybar, fx, fy11, fx11, fy, gx, gy11, gx11, gy, x11, z_calib, Ec, Pr, Ps As Single
+        Dim z, x_top, y_top, x_bottom, y_bottom, x_left, x_right, xbar1, ybar1, xbar, ybar, fx, fy11, fx11, fy, gx, gy11, gx11, gy, y_span, z_calib, Ec, Pr, Ps As Single
         Dim SampleThickness, SampleDiameter As Single
         Dim TempDataTemp As Integer
 
@@ -612,7 +612,7 @@ Public Class Form1
 
             ybar = fy - gy
 
-            x11 = y_top - y_bottom '(divide by 2 to take as it is in the graph form)
+            y_span = y_top - y_bottom '(divide by 2 to take as it is in the graph form)
 
             SampleThickness = Label14.Text
             SampleDiameter = Label15.Text
@@ -631,7 +631,7 @@ Public Class Form1
             ' The polarizations divide by the electrode area π D²/4, with π taken as 3.14. Example
             ' with D = 1.05 cm and ybar = 2: area 0.8655, so Pr = 1 × 35 × 0.1 / 0.8655 ≈ 4.04.
             Pr = ((ybar / 2) * (35) * (0.1 / (3.14 * (SampleDiameter ^ 2) / 4)))
-            Ps = ((x11 / 2) * (35) * (0.1 / (3.14 * (SampleDiameter ^ 2) / 4)))
+            Ps = ((y_span / 2) * (35) * (0.1 / (3.14 * (SampleDiameter ^ 2) / 4)))
 
             If Label10.Text = "Voltage" Then
                 Vpp = Label2.Text * 10
@@ -649,16 +649,16 @@ Public Class Form1
 
 
             ' Six marker points for Series 1: top, the four axis crossings and bottom.
-            seldetro.Rows.Add(New Object() {x_top, y_top})
-            seldetro.Rows.Add(New Object() {fx, fy11})
-            seldetro.Rows.Add(New Object() {gx11, gy})
-            seldetro.Rows.Add(New Object() {x_bottom, y_bottom})
-            seldetro.Rows.Add(New Object() {gx, gy11})
-            seldetro.Rows.Add(New Object() {fx11, fy})
+            series1_table.Rows.Add(New Object() {x_top, y_top})
+            series1_table.Rows.Add(New Object() {fx, fy11})
+            series1_table.Rows.Add(New Object() {gx11, gy})
+            series1_table.Rows.Add(New Object() {x_bottom, y_bottom})
+            series1_table.Rows.Add(New Object() {gx, gy11})
+            series1_table.Rows.Add(New Object() {fx11, fy})
 
             With Chart1.Series(1)
                 .Color = Color.Black
-                .Points.DataBind(seldetro.DefaultView, "A", "B", Nothing)
+                .Points.DataBind(series1_table.DefaultView, "A", "B", Nothing)
                 .ChartType = DataVisualization.Charting.SeriesChartType.Point
                 .BorderWidth = 2
             End With
@@ -706,8 +706,8 @@ Public Class Form1
                 temp = Format(temp, "000")
                 Label9.Text = temp
                 DataGridView1.Rows.Clear()
-                galvabex.Rows.Clear()
-                seldetro.Rows.Clear()
+                series0_table.Rows.Clear()
+                series1_table.Rows.Clear()
 
             ElseIf delay = 40 Then
                 If x_y_xy_capture = 0 Then
@@ -836,16 +836,16 @@ Public Class Form1
         tx1 = 10000
         tx2 = 0
         tx3 = 0
-        galvabex.Rows.Clear()
+        series0_table.Rows.Clear()
         With Chart1.Series(0)
-            .Points.DataBind(galvabex.DefaultView, "X", "Y", Nothing)
+            .Points.DataBind(series0_table.DefaultView, "X", "Y", Nothing)
             .ChartType = SeriesChartType.Line
             .BorderWidth = 2
         End With
-        seldetro.Rows.Clear()
+        series1_table.Rows.Clear()
         With Chart1.Series(1)
             .Color = Color.Maroon
-            .Points.DataBind(seldetro.DefaultView, "A", "B", Nothing)
+            .Points.DataBind(series1_table.DefaultView, "A", "B", Nothing)
             .ChartType = DataVisualization.Charting.SeriesChartType.Point
             .BorderWidth = 2
         End With
@@ -874,8 +874,8 @@ Public Class Form1
                     tx3 = d3
                 End If
             End If
-            galvabex.Rows.Add(New Object() {d1, d2})
-            seldetro.Rows.Add(New Object() {d1, d3})
+            series0_table.Rows.Add(New Object() {d1, d2})
+            series1_table.Rows.Add(New Object() {d1, d3})
         Next
         If tx3 = 0 Then
             MsgBox("data is not available to plot graph")
@@ -896,7 +896,7 @@ Public Class Form1
             End With
 
             With Chart1.Series(0)
-                .Points.DataBind(galvabex.DefaultView, "X", "Y", Nothing)
+                .Points.DataBind(series0_table.DefaultView, "X", "Y", Nothing)
                 .ChartType = DataVisualization.Charting.SeriesChartType.Spline
                 .BorderWidth = 3
             End With
@@ -904,7 +904,7 @@ Public Class Form1
             If Label11.Text = "Pr/Ps (µC / cm ^ 2)" Then
                 With Chart1.Series(1)
                     .Color = Color.Maroon
-                    .Points.DataBind(seldetro.DefaultView, "A", "B", Nothing)
+                    .Points.DataBind(series1_table.DefaultView, "A", "B", Nothing)
                     .ChartType = DataVisualization.Charting.SeriesChartType.Spline
                     .BorderWidth = 3
                 End With
@@ -954,6 +954,6 @@ Public Class Form1
 
     End Sub
     Private Sub SoftwareOperationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SoftwareOperationToolStripMenuItem.Click
-        Process.Start(("Resources\PE- Loop.pdf"))
+        Process.Start("Resources\PE- Loop.pdf")
     End Sub
 End Class
